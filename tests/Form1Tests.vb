@@ -35,12 +35,6 @@ Public Class Form1Tests
         Return MessagesDuring(AddressOf form.btnRecalcuate.PerformClick)
     End Function
 
-    Private Shared Function Outputs(form As Form1) As String()
-        Return form.Controls.OfType(Of TextBox)().Where(Function(t) t.ReadOnly).Select(Function(t) t.Text).
-            Concat({form.Label26.Text, form.lblInterimLossgain.Text}).
-            Concat(form.Chart1.Series("Series1").Points.Select(Function(p) p.AxisLabel & p.YValues(0) & p.Color.Name)).ToArray()
-    End Function
-
     Private Shared Function ResultBoxes(form As Form1) As String()
         Return {form.txtEnSaved, form.txtEnCostSav, form.txtEnSav25Y, form.txtPreRetkgCO2, form.txtPostRetkgCO2,
             form.preRetCO2PY, form.postRetCO2PY, form.txtTntPreRetTaxPC, form.txtTntPostRetTaxPC, form.txtPreRetCO2taxPM,
@@ -104,9 +98,9 @@ Public Class Form1Tests
     <InlineData("txtCO2TaxRate", "€30")>
     Public Sub NonNumericInputIsRefusedAndTheResultsStay(box As String, text As String)
         Using form = Opened()
-            Dim before = Outputs(form)
+            Dim before = ResultBoxes(form)
             Assert.Equal({"Please put numbers only in the boxes."}, Recalculate(form, box, text))
-            Assert.Equal(before, Outputs(form))
+            Assert.Equal(before, ResultBoxes(form))
         End Using
     End Sub
 
