@@ -170,9 +170,8 @@ Public Class Form1
         ' Sum of a geometric series: a monthly amount for 300 months (25 years), with the first
         ' month undiscounted and each later month multiplied by Rate once more. At a 6% discount
         ' rate the factor (1 - 0.995^300) / 0.005 is about 155.54, so a saving of 56 €/month is
-        ' worth about 8,710 €. A discount rate of 0 makes both the numerator and the denominator
-        ' 0.
-        NPVEnCostSav = EnCostSavPM * (1 - Rate ^ (300)) / (1 - Rate)
+        ' worth about 8,710 €. A discount rate of 0 makes Rate 1 and the factor simply 300.
+        NPVEnCostSav = EnCostSavPM * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
         txtNPVEnSav.Text = Int(NPVEnCostSav)
         Dim taxRedn As Double
         ' This can be negative. A lower emission rate after the retrofit can move the tenant into
@@ -180,7 +179,7 @@ Public Class Form1
         taxRedn = preRetCO2Tax - postRetCO2Tax
         Dim taxRednPM As Long
         Dim NPVTaxRedn As Long
-        NPVTaxRedn = taxRedn * (1 - Rate ^ (300)) / (1 - Rate)
+        NPVTaxRedn = taxRedn * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
         txtNPVTaxRedn.Text = Int(NPVTaxRedn)
 
         'Rent increase
@@ -195,14 +194,12 @@ Public Class Form1
         threeYrRentIncr = Val(txt3YrRentIncr.Text)
         rentIncr = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
         rentIncrPC = rentIncr / Val(txtPreRetRent.Text)
-        ' The 3-yearly increase is applied once, as a fixed uplift of one 36th of its percentage:
-        ' 15 gives 1 + 15/3600 ≈ 1.00417. Dividing by the pre-retrofit rent above and multiplying
-        ' by it again below cancels out. The result is the monthly rent difference times that
-        ' factor, so 480 → 620 gives 140 × 1.00417 ≈ 140.58 €/month. A pre-retrofit rent of 0
-        ' leaves the monthly figure NaN.
-        rentIncrCutPC = rentIncrPC * (1 + (threeYrRentIncr / 3600))
+        ' Dividing by the pre-retrofit rent above and multiplying by it again below cancels out,
+        ' so 480 → 620 gives the monthly rent difference of 140 €. RentIncrNPV raises it by the
+        ' 3-yearly increase every 36 months. A pre-retrofit rent of 0 leaves the monthly figure NaN.
+        rentIncrCutPC = rentIncrPC
         rentIncrCutPM = rentIncrCutPC * Val(txtPreRetRent.Text)
-        NPVRentCut = rentIncrCutPM * (1 - Rate ^ (300)) / (1 - Rate)
+        NPVRentCut = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300)
         ' Int rounds down to whole euros, and the chart later reads this figure back from the box.
         txtNPVRentInc.Text = Int(NPVRentCut)
         Dim NPVtotal As Long
@@ -276,10 +273,10 @@ Public Class Form1
         ' The same sum, cut to the years entered. 300 × YearsStaying / 25 is 12 months per year,
         ' so 5 years gives 60 months and a factor of (1 - 0.995^60) / 0.005 ≈ 51.9 at 6%. A value
         ' of 0 gives 0 months, so all three interim values are 0.
-        EnSavNPV = EnCostSavPM * (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate)
-        rentSavNPV = taxRedn * (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate)
+        EnSavNPV = EnCostSavPM * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
+        rentSavNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
         totalEnRentSavNPVnow = EnSavNPV + rentSavNPV
-        rentPayNPV = rentIncrCutPM * (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate)
+        rentPayNPV = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
         benfitsSoFar = totalEnRentSavNPVnow - rentPayNPV
         txtInterimLossGain.Text = Math.Round(benfitsSoFar, 2)
 
@@ -524,20 +521,20 @@ Public Class Form1
         EnCostSavPM = EnCostSav
         Disc = Val(txtDiscRate.Text)
         Rate = 1 - (Disc / 1200)
-        NPVEnCostSav = EnCostSavPM * (1 - Rate ^ (300)) / (1 - Rate)
+        NPVEnCostSav = EnCostSavPM * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
         txtNPVEnSav.Text = Int(NPVEnCostSav)
 
         taxRedn = preRetCO2Tax - postRetCO2Tax
-        NPVTaxRedn = taxRedn * (1 - Rate ^ (300)) / (1 - Rate)
+        NPVTaxRedn = taxRedn * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
         txtNPVTaxRedn.Text = Int(NPVTaxRedn)
 
         'Rent increase
         threeYrRentIncr = Val(txt3YrRentIncr.Text)
         rentIncr = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
         rentIncrPC = rentIncr / Val(txtPreRetRent.Text)
-        rentIncrCutPC = rentIncrPC * (1 + (threeYrRentIncr / 3600))
+        rentIncrCutPC = rentIncrPC
         rentIncrCutPM = rentIncrCutPC * Val(txtPreRetRent.Text)
-        NPVRentCut = rentIncrCutPM * (1 - Rate ^ (300)) / (1 - Rate)
+        NPVRentCut = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300)
         txtNPVRentInc.Text = Int(NPVRentCut)
         NPVtotal = NPVEnCostSav + NPVTaxRedn - NPVRentCut
         If NPVtotal > 0 Then
@@ -585,10 +582,10 @@ Public Class Form1
 
         EnSavNow = Ens25Y * YearsStaying / 25
         EnCostNow = EnSavNow * EnCost
-        EnSavNPV = EnCostSavPM * (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate)
-        rentSavNPV = taxRedn * (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate)
+        EnSavNPV = EnCostSavPM * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
+        rentSavNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
         totalEnRentSavNPVnow = EnSavNPV + rentSavNPV
-        rentPayNPV = rentIncrCutPM * (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate)
+        rentPayNPV = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
         benfitsSoFar = totalEnRentSavNPVnow - rentPayNPV
         txtInterimLossGain.Text = Math.Round(benfitsSoFar, 2)
 
@@ -605,6 +602,18 @@ Public Class Form1
             MsgBox("WARNING: The landlady/landlord has increased the annual rent by " & Math.Round(rentIncrPerSqM, 2) & " euros per square meter per month, which is higher than the legally permissible maxmum of 2.00 euros/m2/month. You should also check whether the annual rent increase is within the legal limit of 8% of the energy efficiency improvement costs.")
         End If
     End Sub
+
+    ''' <summary>
+    ''' Present value of the monthly rent increase over the given number of months. The increase
+    ''' rises by the 3-yearly percentage after every 36 months, and each month is discounted by Rate
+    ''' once more than the one before, the first month not at all.
+    ''' </summary>
+    Private Function RentIncrNPV(rentIncrPM As Double, threeYrRentIncr As Double, Rate As Double, months As Double) As Double
+        RentIncrNPV = 0
+        For month As Integer = 0 To months - 1
+            RentIncrNPV += rentIncrPM * (1 + threeYrRentIncr / 100) ^ (month \ 36) * Rate ^ month
+        Next
+    End Function
 
     Private Sub btnChart_Click(sender As Object, e As EventArgs)
         Dim NPVRentIncr As Long
@@ -677,7 +686,7 @@ Public Class Form1
     End Sub
 
     Private Sub Label9_Click(sender As Object, e As EventArgs) Handles Label9.Click
-        MsgBox("The landlady/landlord is allowed to increase the rent by up to 15% once every 3 years, though there are exceptions to this. This means that the increase in rent due to the energy effiency upgrade will be further increased by this percentage, once every 15 years. The calculation of costs and benefits takes this into account.")
+        MsgBox("The landlady/landlord is allowed to increase the rent by up to 15% once every 3 years, though there are exceptions to this. This means that the increase in rent due to the energy effiency upgrade will be further increased by this percentage, once every 3 years. The calculation of costs and benefits takes this into account.")
     End Sub
 
     Private Sub Label10_Click(sender As Object, e As EventArgs) Handles Label10.Click

@@ -56,13 +56,14 @@ Public Class Form1Tests
     Public Sub OpeningShowsTheResultsOfTheDefaultInputs()
         Using form = Opened()
             Assert.Equal({"70", "56", "140000", "25.48", "12.74", "2.04", "1.02", "70", "90", "3.57", "2.29", "25",
-                "8710", "198", "21866", "12959"}, ResultBoxes(form))
+                "8710", "198", "33394", "24487"}, ResultBoxes(form))
             Assert.Equal("You will make a loss of net present value (euros):", form.Label26.Text)
             Assert.Equal(Color.Red, form.Label26.ForeColor)
             Assert.Equal(Color.Red, form.txtNPVLossGain.ForeColor)
-            AssertChart(form, "Costs", -21866, Color.HotPink, "Benefits", 8908, Color.Black, "Loss", -12958, Color.Red)
+            AssertChart(form, "Costs", -33394, Color.HotPink, "Benefits", 8908, Color.Black, "Loss", -24486, Color.Red)
             Assert.Equal("After 5 years you will suffer a net loss, npv: (€)", form.lblInterimLossgain.Text)
-            Assert.Equal("-4327.74", form.txtInterimLossGain.Text)
+            ' The rent difference of 140 €/month rises by 15% after 36 months.
+            Assert.Equal("-4694.89", form.txtInterimLossGain.Text)
         End Using
     End Sub
 
@@ -76,13 +77,19 @@ Public Class Form1Tests
             Assert.Empty(messages)
             ' A lower emission rate moves the tenant into a higher share band, so the tax reduction is negative.
             Assert.Equal({"120", "50", "300000", "44.1", "24", "4.41", "2.4", "30", "70", "4.96", "6.3", "50",
-                "9491", "-254", "5710", "3527"}, ResultBoxes(form))
+                "9491", "-254", "7776", "1461"}, ResultBoxes(form))
             Assert.Equal("You will make a gain of net present value (euros):", form.Label26.Text)
             Assert.Equal(Color.Blue, form.Label26.ForeColor)
             Assert.Equal(Color.Blue, form.txtNPVLossGain.ForeColor)
-            AssertChart(form, "Costs", -5710, Color.HotPink, "Benefits", 9237, Color.Black, "Profit", 3527, Color.Green)
+            AssertChart(form, "Costs", -7776, Color.HotPink, "Benefits", 9237, Color.Black, "Profit", 1461, Color.Green)
             Assert.Equal("After 10 years you will have made a net gain, npv: (€)", form.lblInterimLossgain.Text)
-            Assert.Equal("1839.93", form.txtInterimLossGain.Text)
+            Assert.Equal("1507.9", form.txtInterimLossGain.Text)
+
+            ' A discount rate of 0 adds up the months undiscounted: 300 × 50 €, 300 × -1.34 € and the rising rent.
+            Assert.Empty(Recalculate(form, "txtDiscRate", "0"))
+            Assert.Equal({"15000", "-402", "13122", "1476"},
+                {form.txtNPVEnSav.Text, form.txtNPVTaxRedn.Text, form.txtNPVRentInc.Text, form.txtNPVLossGain.Text})
+            Assert.Equal("1785.39", form.txtInterimLossGain.Text)
         End Using
     End Sub
 
@@ -175,7 +182,7 @@ Public Class Form1Tests
             Assert.Equal(Color.FromName(colour), form.Label26.ForeColor)
             Assert.Equal(Color.FromName(colour), form.txtNPVLossGain.ForeColor)
             If colour = "Red" Then
-                AssertChart(form, "Costs", -21866, Color.HotPink, "Benefits", 8908, Color.Black, "Loss", -12958, Color.Red)
+                AssertChart(form, "Costs", -33394, Color.HotPink, "Benefits", 8908, Color.Black, "Loss", -24486, Color.Red)
             Else
                 AssertChart(form, "Costs", 0, Color.HotPink, "Benefits", 0, Color.Black)
             End If
