@@ -134,7 +134,7 @@ Public Class Form1
         Dim CO2Redn25Y As Long
         ' Tonnes saved over 25 years: (2.0384 - 1.0192) × 25 = 25.48, which the Long stores as 25.
         CO2Redn25Y = (preRetCO2PY - postRetCO2PY) * 25
-        txtCO2Redn25Y.Text = Int(CO2Redn25Y)
+        txtCO2Redn25Y.Text = CO2Redn25Y
 
         'Calculate net present value
         Dim EnCostPC As Double
@@ -172,7 +172,7 @@ Public Class Form1
         ' rate the factor (1 - 0.995^300) / 0.005 is about 155.54, so a saving of 56 €/month is
         ' worth about 8,710 €. A discount rate of 0 makes Rate 1 and the factor simply 300.
         NPVEnCostSav = EnCostSavPM * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
-        txtNPVEnSav.Text = Int(NPVEnCostSav)
+        txtNPVEnSav.Text = NPVEnCostSav
         Dim taxRedn As Double
         ' This can be negative. A lower emission rate after the retrofit can move the tenant into
         ' a higher share band, so the tenant's tax can rise even when total emissions fall.
@@ -180,7 +180,7 @@ Public Class Form1
         Dim taxRednPM As Long
         Dim NPVTaxRedn As Long
         NPVTaxRedn = taxRedn * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
-        txtNPVTaxRedn.Text = Int(NPVTaxRedn)
+        txtNPVTaxRedn.Text = NPVTaxRedn
 
         'Rent increase
         Dim threeYrRentIncr As Double
@@ -209,7 +209,7 @@ Public Class Form1
         If NPVtotal > 0 Then
             Label26.ForeColor = Color.Blue
             txtNPVLossGain.ForeColor = Color.Blue
-            txtNPVLossGain.Text = Int(NPVtotal)
+            txtNPVLossGain.Text = NPVtotal
             Label26.Text = "You will make a gain of net present value (euros):"
         ElseIf NPVtotal < 0 Then
             Label26.ForeColor = Color.Red
@@ -217,12 +217,12 @@ Public Class Form1
             ' The box shows the amount without its sign, and the red colour and label text carry
             ' the loss.
             NPVtotal = NPVtotal * -1
-            txtNPVLossGain.Text = Int(NPVtotal)
+            txtNPVLossGain.Text = NPVtotal
             Label26.Text = "You will make a loss of net present value (euros):"
         ElseIf NPVtotal = 0 Then
             Label26.ForeColor = Color.Black
             txtNPVLossGain.ForeColor = Color.Black
-            txtNPVLossGain.Text = Int(NPVtotal)
+            txtNPVLossGain.Text = NPVtotal
             Label26.Text = "You will break even on net present value (euros):"
         End If
 
@@ -514,7 +514,7 @@ Public Class Form1
         txtPostRetCO2TaxPM.Text = Math.Round(postRetCO2Tax, 2)
 
         CO2Redn25Y = (preRetCO2PY - postRetCO2PY) * 25
-        txtCO2Redn25Y.Text = Int(CO2Redn25Y)
+        txtCO2Redn25Y.Text = CO2Redn25Y
 
         'Calculate net present value
         EnCost = Val(txtEnCost.Text)
@@ -522,11 +522,11 @@ Public Class Form1
         Disc = Val(txtDiscRate.Text)
         Rate = 1 - (Disc / 1200)
         NPVEnCostSav = EnCostSavPM * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
-        txtNPVEnSav.Text = Int(NPVEnCostSav)
+        txtNPVEnSav.Text = NPVEnCostSav
 
         taxRedn = preRetCO2Tax - postRetCO2Tax
         NPVTaxRedn = taxRedn * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
-        txtNPVTaxRedn.Text = Int(NPVTaxRedn)
+        txtNPVTaxRedn.Text = NPVTaxRedn
 
         'Rent increase
         threeYrRentIncr = Val(txt3YrRentIncr.Text)
@@ -540,18 +540,18 @@ Public Class Form1
         If NPVtotal > 0 Then
             Label26.ForeColor = Color.Blue
             txtNPVLossGain.ForeColor = Color.Blue
-            txtNPVLossGain.Text = Int(NPVtotal)
+            txtNPVLossGain.Text = NPVtotal
             Label26.Text = "You will make a gain of net present value (euros):"
         ElseIf NPVtotal < 0 Then
             Label26.ForeColor = Color.Red
             txtNPVLossGain.ForeColor = Color.Red
             NPVtotal = NPVtotal * -1
-            txtNPVLossGain.Text = Int(NPVtotal)
+            txtNPVLossGain.Text = NPVtotal
             Label26.Text = "You will make a loss of net present value (euros):"
         ElseIf NPVtotal = 0 Then
             Label26.ForeColor = Color.Black
             txtNPVLossGain.ForeColor = Color.Black
-            txtNPVLossGain.Text = Int(NPVtotal)
+            txtNPVLossGain.Text = NPVtotal
             Label26.Text = "You will break even on net present value (euros):"
         End If
 
