@@ -137,7 +137,6 @@ Public Class Form1
         txtCO2Redn25Y.Text = CO2Redn25Y
 
         'Calculate net present value
-        Dim EnCostPC As Double
         FlrArea = Val(txtFloorArea.Text)
         Dim EnCost As Double
         Dim EnCostPost As Double
@@ -177,7 +176,6 @@ Public Class Form1
         ' This can be negative. A lower emission rate after the retrofit can move the tenant into
         ' a higher share band, so the tenant's tax can rise even when total emissions fall.
         taxRedn = preRetCO2Tax - postRetCO2Tax
-        Dim taxRednPM As Long
         Dim NPVTaxRedn As Long
         NPVTaxRedn = taxRedn * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
         txtNPVTaxRedn.Text = NPVTaxRedn
@@ -187,8 +185,6 @@ Public Class Form1
         Dim rentIncr As Double
         Dim rentIncrPC As Double
         Dim rentIncrPM As Double
-        Dim preRetRentCut As Double
-        Dim rentIncrCutPC As Double
         Dim rentIncrCutPM As Double
         Dim NPVRentCut As Double
         threeYrRentIncr = Val(txt3YrRentIncr.Text)
@@ -197,8 +193,7 @@ Public Class Form1
         ' Dividing by the pre-retrofit rent above and multiplying by it again below cancels out,
         ' so 480 → 620 gives the monthly rent difference of 140 €. RentIncrNPV raises it by the
         ' 3-yearly increase every 36 months. A pre-retrofit rent of 0 leaves the monthly figure NaN.
-        rentIncrCutPC = rentIncrPC
-        rentIncrCutPM = rentIncrCutPC * Val(txtPreRetRent.Text)
+        rentIncrCutPM = rentIncrPC * Val(txtPreRetRent.Text)
         NPVRentCut = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300)
         ' Int rounds down to whole euros, and the chart later reads this figure back from the box.
         txtNPVRentInc.Text = Int(NPVRentCut)
@@ -263,9 +258,6 @@ Public Class Form1
         YearsStaying = Val(txtYrsStaying.Text)
         Dim benfitsSoFar As Double
 
-        Dim EnSavNow As Double = Ens25Y * YearsStaying / 25
-        Dim EnCostNow As Double = EnSavNow * EnCost
-
         Dim EnSavNPV As Double
         Dim rentSavNPV As Double
         Dim totalEnRentSavNPVnow As Double
@@ -288,12 +280,9 @@ Public Class Form1
         End If
 
         Dim rentIncreasePA As Single
-        Dim preRetRentPA As Single
-        Dim rentIncreasePC As Single
         Dim rentIncrPerSqM As Single
         ' The rent boxes hold €/month, so this difference is monthly too.
         rentIncreasePA = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
-        rentIncreasePC = 12 * rentIncreasePA / preRetRentPA * 100
         rentIncrPerSqM = rentIncreasePA / FlrArea
         ' The cap test uses the monthly rent difference per m²: 140 € over 80 m² is 1.75 and gives
         ' no warning. A value of exactly 2.00 does not warn either.
@@ -324,9 +313,7 @@ Public Class Form1
         Dim postRetCO2Tax As Double
         Dim postRetTaxPC As Double
         Dim CO2Redn25Y As Long
-        Dim FlorArea As Double
         Dim EnCost As Double
-        Dim EnCostPC As Double
         Dim EnCostPost As Double
         Dim postEnCost As Double
         Dim preEnCost As Double
@@ -336,12 +323,10 @@ Public Class Form1
         Dim Rate As Double
         Dim NPVEnCostSav As Long
         Dim taxRedn As Double
-        Dim taxRednPM As Long
         Dim NPVTaxRedn As Long
         Dim threeYrRentIncr As Double
         Dim rentIncr As Double
         Dim rentIncrPC As Double
-        Dim rentIncrCutPC As Double
         Dim rentIncrCutPM As Double
         Dim NPVRentCut As Double
         Dim NPVtotal As Long
@@ -353,15 +338,11 @@ Public Class Form1
         Dim ProfitLoss As Long
         Dim YearsStaying As Integer
         Dim benfitsSoFar As Double
-        Dim EnSavNow As Double
-        Dim EnCostNow As Double
         Dim EnSavNPV As Double
         Dim rentSavNPV As Double
         Dim totalEnRentSavNPVnow As Double
         Dim rentPayNPV As Double
         Dim rentIncreasePA As Single
-        Dim preRetRentPA As Single
-        Dim rentIncreasePC As Single
         Dim rentIncrPerSqM As Single
 
         ' Every check runs before anything is written, so a rejected entry leaves the previous
@@ -532,8 +513,7 @@ Public Class Form1
         threeYrRentIncr = Val(txt3YrRentIncr.Text)
         rentIncr = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
         rentIncrPC = rentIncr / Val(txtPreRetRent.Text)
-        rentIncrCutPC = rentIncrPC
-        rentIncrCutPM = rentIncrCutPC * Val(txtPreRetRent.Text)
+        rentIncrCutPM = rentIncrPC * Val(txtPreRetRent.Text)
         NPVRentCut = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300)
         txtNPVRentInc.Text = Int(NPVRentCut)
         NPVtotal = NPVEnCostSav + NPVTaxRedn - NPVRentCut
@@ -580,8 +560,6 @@ Public Class Form1
 
         YearsStaying = Val(txtYrsStaying.Text)
 
-        EnSavNow = Ens25Y * YearsStaying / 25
-        EnCostNow = EnSavNow * EnCost
         EnSavNPV = EnCostSavPM * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
         rentSavNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
         totalEnRentSavNPVnow = EnSavNPV + rentSavNPV
@@ -596,7 +574,6 @@ Public Class Form1
         End If
 
         rentIncreasePA = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
-        rentIncreasePC = 12 * rentIncreasePA / preRetRentPA * 100
         rentIncrPerSqM = rentIncreasePA / FlrArea
         If rentIncrPerSqM > 2 Then
             MsgBox("WARNING: The landlady/landlord has increased the annual rent by " & Math.Round(rentIncrPerSqM, 2) & " euros per square meter per month, which is higher than the legally permissible maxmum of 2.00 euros/m2/month. You should also check whether the annual rent increase is within the legal limit of 8% of the energy efficiency improvement costs.")
