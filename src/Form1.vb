@@ -9,18 +9,18 @@ Public Class Form1
     ''' checked here.
     ''' </summary>
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim Enss As Long
+        Dim EnSaved As Long
         ' Val returns a Double, and storing it in a Long rounds consumption to a whole kWh/m²/y.
         ' Text that does not start with a number gives 0.
         Dim preRetCons As Long = Val(txtPreRetCons.Text)
         Dim postRetCons As Long = Val(txtPostRetCons.Text)
-        Enss = preRetCons - postRetCons
-        txtEnSaved.Text = Enss
+        EnSaved = preRetCons - postRetCons
+        txtEnSaved.Text = EnSaved
         Dim Ens25Y As Long
         Dim FlrArea As Double = Val(txtFloorArea.Text)
         ' Energy saved over 25 years for the whole dwelling: 80 m² × 70 kWh/m²/y × 25 = 140,000
         ' kWh.
-        Ens25Y = FlrArea * Enss * 25
+        Ens25Y = FlrArea * EnSaved * 25
         txtEnSav25Y.Text = Ens25Y
         Dim preRetCO2PM As Double
         Dim postRetCO2PM As Double
@@ -185,22 +185,21 @@ Public Class Form1
         Dim rentIncr As Double
         Dim rentIncrPC As Double
         Dim rentIncrPM As Double
-        Dim rentIncrCutPM As Double
-        Dim NPVRentCut As Double
+        Dim NPVRentInc As Double
         threeYrRentIncr = Val(txt3YrRentIncr.Text)
         rentIncr = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
         rentIncrPC = rentIncr / Val(txtPreRetRent.Text)
         ' Dividing by the pre-retrofit rent above and multiplying by it again below cancels out,
         ' so 480 → 620 gives the monthly rent difference of 140 €. RentIncrNPV raises it by the
         ' 3-yearly increase every 36 months. A pre-retrofit rent of 0 leaves the monthly figure NaN.
-        rentIncrCutPM = rentIncrPC * Val(txtPreRetRent.Text)
-        NPVRentCut = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300)
+        rentIncrPM = rentIncrPC * Val(txtPreRetRent.Text)
+        NPVRentInc = RentIncrNPV(rentIncrPM, threeYrRentIncr, Rate, 300)
         ' Int rounds down to whole euros, and the chart later reads this figure back from the box.
-        txtNPVRentInc.Text = Int(NPVRentCut)
+        txtNPVRentInc.Text = Int(NPVRentInc)
         Dim NPVtotal As Long
         ' The total is positive for a gain. With the default inputs it is about 8,710 + 198 -
         ' 21,867 ≈ -12,959, which is shown as a red loss of 12,959.
-        NPVtotal = NPVEnCostSav + NPVTaxRedn - NPVRentCut
+        NPVtotal = NPVEnCostSav + NPVTaxRedn - NPVRentInc
         If NPVtotal > 0 Then
             Label26.ForeColor = Color.Blue
             txtNPVLossGain.ForeColor = Color.Blue
@@ -233,10 +232,10 @@ Public Class Form1
         Benefits = NPVEnCostSavMM + NPVtaxRednMM
         ' Clearing first stops repeated runs from stacking points.
         Chart1.Series("Series1").Points.Clear()
-        Dim CostPM As Long
+        Dim Costs As Long
         ' Costs are plotted as a negative bar, below the axis.
-        CostPM = -1 * NPVRentIncr
-        Chart1.Series("Series1").Points.AddXY("Costs", CostPM)
+        Costs = -1 * NPVRentIncr
+        Chart1.Series("Series1").Points.AddXY("Costs", Costs)
         Chart1.Series("Series1").Points.AddXY("Benefits", Benefits)
         Chart1.Series("Series1").Points(0).Color = Color.HotPink
         Chart1.Series("Series1").Points(1).Color = Color.Black
@@ -256,34 +255,34 @@ Public Class Form1
         End If
         Dim YearsStaying As Integer
         YearsStaying = Val(txtYrsStaying.Text)
-        Dim benfitsSoFar As Double
+        Dim benefitsSoFar As Double
 
         Dim EnSavNPV As Double
-        Dim rentSavNPV As Double
-        Dim totalEnRentSavNPVnow As Double
+        Dim taxRednNPV As Double
+        Dim totalEnTaxSavNPVnow As Double
         Dim rentPayNPV As Double
         ' The same sum, cut to the years entered. 300 × YearsStaying / 25 is 12 months per year,
         ' so 5 years gives 60 months and a factor of (1 - 0.995^60) / 0.005 ≈ 51.9 at 6%. A value
         ' of 0 gives 0 months, so all three interim values are 0.
         EnSavNPV = EnCostSavPM * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
-        rentSavNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
-        totalEnRentSavNPVnow = EnSavNPV + rentSavNPV
-        rentPayNPV = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
-        benfitsSoFar = totalEnRentSavNPVnow - rentPayNPV
-        txtInterimLossGain.Text = Math.Round(benfitsSoFar, 2)
+        taxRednNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
+        totalEnTaxSavNPVnow = EnSavNPV + taxRednNPV
+        rentPayNPV = RentIncrNPV(rentIncrPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
+        benefitsSoFar = totalEnTaxSavNPVnow - rentPayNPV
+        txtInterimLossGain.Text = Math.Round(benefitsSoFar, 2)
 
         ' Zero counts as a gain here, whereas the 25-year result has its own break-even text.
-        If benfitsSoFar < 0 Then
+        If benefitsSoFar < 0 Then
             lblInterimLossgain.Text = "After " & YearsStaying & " years you will suffer a net loss, npv: (€)"
         Else
             lblInterimLossgain.Text = "After " & YearsStaying & " years you will have made a net gain, npv: (€)"
         End If
 
-        Dim rentIncreasePA As Single
+        Dim rentIncreasePM As Single
         Dim rentIncrPerSqM As Single
         ' The rent boxes hold €/month, so this difference is monthly too.
-        rentIncreasePA = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
-        rentIncrPerSqM = rentIncreasePA / FlrArea
+        rentIncreasePM = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
+        rentIncrPerSqM = rentIncreasePM / FlrArea
         ' The cap test uses the monthly rent difference per m²: 140 € over 80 m² is 1.75 and gives
         ' no warning. A value of exactly 2.00 does not warn either.
         If rentIncrPerSqM > 2 Then
@@ -296,7 +295,7 @@ Public Class Form1
     ''' boxes.
     ''' </summary>
     Private Sub btnRecalcuate_Click(sender As Object, e As EventArgs) Handles btnRecalcuate.Click
-        Dim Enss As Long
+        Dim EnSaved As Long
         Dim preRetCons As Long
         Dim postRetCons As Long
         Dim Ens25Y As Long
@@ -327,22 +326,22 @@ Public Class Form1
         Dim threeYrRentIncr As Double
         Dim rentIncr As Double
         Dim rentIncrPC As Double
-        Dim rentIncrCutPM As Double
-        Dim NPVRentCut As Double
+        Dim rentIncrPM As Double
+        Dim NPVRentInc As Double
         Dim NPVtotal As Long
         Dim NPVRentIncr As Long
         Dim NPVEnCostSavMM As Long
         Dim NPVtaxRednMM As Long
         Dim Benefits As Long
-        Dim CostPM As Long
+        Dim Costs As Long
         Dim ProfitLoss As Long
         Dim YearsStaying As Integer
-        Dim benfitsSoFar As Double
+        Dim benefitsSoFar As Double
         Dim EnSavNPV As Double
-        Dim rentSavNPV As Double
-        Dim totalEnRentSavNPVnow As Double
+        Dim taxRednNPV As Double
+        Dim totalEnTaxSavNPVnow As Double
         Dim rentPayNPV As Double
-        Dim rentIncreasePA As Single
+        Dim rentIncreasePM As Single
         Dim rentIncrPerSqM As Single
 
         ' Every check runs before anything is written, so a rejected entry leaves the previous
@@ -394,8 +393,8 @@ Public Class Form1
         End If
         preRetCons = Val(txtPreRetCons.Text)
         postRetCons = Val(txtPostRetCons.Text)
-        Enss = preRetCons - postRetCons
-        txtEnSaved.Text = Enss
+        EnSaved = preRetCons - postRetCons
+        txtEnSaved.Text = EnSaved
         FlrArea = Val(txtFloorArea.Text)
         EnCost = Val(txtEnCost.Text)
         EnCostPost = Val(txtEnCostPost.Text)
@@ -404,7 +403,7 @@ Public Class Form1
         EnCostSav = preEnCost - postEnCost
         txtEnCostSav.Text = Math.Round(EnCostSav, 2)
         FlrArea = Val(txtFloorArea.Text)
-        Ens25Y = FlrArea * Enss * 25
+        Ens25Y = FlrArea * EnSaved * 25
         txtEnSav25Y.Text = Ens25Y
         If comboPreRet.Text = "Gas" Then
             preRetCO2Intens = 0.182
@@ -513,10 +512,10 @@ Public Class Form1
         threeYrRentIncr = Val(txt3YrRentIncr.Text)
         rentIncr = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
         rentIncrPC = rentIncr / Val(txtPreRetRent.Text)
-        rentIncrCutPM = rentIncrPC * Val(txtPreRetRent.Text)
-        NPVRentCut = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300)
-        txtNPVRentInc.Text = Int(NPVRentCut)
-        NPVtotal = NPVEnCostSav + NPVTaxRedn - NPVRentCut
+        rentIncrPM = rentIncrPC * Val(txtPreRetRent.Text)
+        NPVRentInc = RentIncrNPV(rentIncrPM, threeYrRentIncr, Rate, 300)
+        txtNPVRentInc.Text = Int(NPVRentInc)
+        NPVtotal = NPVEnCostSav + NPVTaxRedn - NPVRentInc
         If NPVtotal > 0 Then
             Label26.ForeColor = Color.Blue
             txtNPVLossGain.ForeColor = Color.Blue
@@ -540,8 +539,8 @@ Public Class Form1
         NPVtaxRednMM = Val(txtNPVTaxRedn.Text)
         Benefits = NPVEnCostSavMM + NPVtaxRednMM
         Chart1.Series("Series1").Points.Clear()
-        CostPM = -1 * NPVRentIncr
-        Chart1.Series("Series1").Points.AddXY("Costs", CostPM)
+        Costs = -1 * NPVRentIncr
+        Chart1.Series("Series1").Points.AddXY("Costs", Costs)
         Chart1.Series("Series1").Points.AddXY("Benefits", Benefits)
         Chart1.Series("Series1").Points(0).Color = Color.HotPink
         Chart1.Series("Series1").Points(1).Color = Color.Black
@@ -561,20 +560,20 @@ Public Class Form1
         YearsStaying = Val(txtYrsStaying.Text)
 
         EnSavNPV = EnCostSavPM * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
-        rentSavNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
-        totalEnRentSavNPVnow = EnSavNPV + rentSavNPV
-        rentPayNPV = RentIncrNPV(rentIncrCutPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
-        benfitsSoFar = totalEnRentSavNPVnow - rentPayNPV
-        txtInterimLossGain.Text = Math.Round(benfitsSoFar, 2)
+        taxRednNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
+        totalEnTaxSavNPVnow = EnSavNPV + taxRednNPV
+        rentPayNPV = RentIncrNPV(rentIncrPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
+        benefitsSoFar = totalEnTaxSavNPVnow - rentPayNPV
+        txtInterimLossGain.Text = Math.Round(benefitsSoFar, 2)
 
-        If benfitsSoFar < 0 Then
+        If benefitsSoFar < 0 Then
             lblInterimLossgain.Text = "After " & YearsStaying & " years you will suffer a net loss, npv: (€)"
         Else
             lblInterimLossgain.Text = "After " & YearsStaying & " years you will have made a net gain, npv: (€)"
         End If
 
-        rentIncreasePA = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
-        rentIncrPerSqM = rentIncreasePA / FlrArea
+        rentIncreasePM = Val(txtPostRetRent.Text) - Val(txtPreRetRent.Text)
+        rentIncrPerSqM = rentIncreasePM / FlrArea
         If rentIncrPerSqM > 2 Then
             MsgBox("WARNING: The landlady/landlord has increased the annual rent by " & Math.Round(rentIncrPerSqM, 2) & " euros per square meter per month, which is higher than the legally permissible maxmum of 2.00 euros/m2/month. You should also check whether the annual rent increase is within the legal limit of 8% of the energy efficiency improvement costs.")
         End If
@@ -602,9 +601,9 @@ Public Class Form1
         Dim Benefits As Long
         Benefits = NPVEnCostSavMM + NPVtaxRednMM
         Chart1.Series("Series1").Points.Clear()
-        Dim CostPM As Long
-        CostPM = -1 * NPVRentIncr
-        Chart1.Series("Series1").Points.AddXY("Costs", CostPM)
+        Dim Costs As Long
+        Costs = -1 * NPVRentIncr
+        Chart1.Series("Series1").Points.AddXY("Costs", Costs)
         Chart1.Series("Series1").Points.AddXY("Benefits", Benefits)
 
         Dim ProfitLoss As Long
