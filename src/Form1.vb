@@ -198,7 +198,7 @@ Public Class Form1
         txtNPVRentInc.Text = Int(NPVRentInc)
         Dim NPVtotal As Long
         ' The total is positive for a gain. With the default inputs it is about 8,710 + 198 -
-        ' 21,867 ≈ -12,959, which is shown as a red loss of 12,959.
+        ' 33,395 ≈ -24,487, which is shown as a red loss of 24,487.
         NPVtotal = NPVEnCostSav + NPVTaxRedn - NPVRentInc
         If NPVtotal > 0 Then
             Label26.ForeColor = Color.Blue
