@@ -137,7 +137,6 @@ Public Class Form1
         txtCO2Redn25Y.Text = CO2Redn25Y
 
         'Calculate net present value
-        FlrArea = Val(txtFloorArea.Text)
         Dim EnCost As Double
         Dim EnCostPost As Double
 
@@ -153,7 +152,6 @@ Public Class Form1
         postEnCost = postRetCons * EnCostPost * FlrArea / 12
         EnCostSav = preEnCost - postEnCost
         txtEnCostSav.Text = Math.Round(EnCostSav, 2)
-        EnCost = Val(txtEnCost.Text)
         Dim EnCostSavPM As Long
         ' Assigning to a Long rounds the monthly saving to whole euros before it is discounted, so
         ' 55.6 and 56.4 both become 56.
@@ -402,7 +400,6 @@ Public Class Form1
         postEnCost = postRetCons * EnCostPost * FlrArea / 12
         EnCostSav = preEnCost - postEnCost
         txtEnCostSav.Text = Math.Round(EnCostSav, 2)
-        FlrArea = Val(txtFloorArea.Text)
         Ens25Y = FlrArea * EnSaved * 25
         txtEnSav25Y.Text = Ens25Y
         If comboPreRet.Text = "Gas" Then
@@ -497,7 +494,6 @@ Public Class Form1
         txtCO2Redn25Y.Text = CO2Redn25Y
 
         'Calculate net present value
-        EnCost = Val(txtEnCost.Text)
         EnCostSavPM = EnCostSav
         Disc = Val(txtDiscRate.Text)
         Rate = 1 - (Disc / 1200)
