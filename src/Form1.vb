@@ -167,15 +167,15 @@ Public Class Form1
         ' Sum of a geometric series: a monthly amount for 300 months (25 years), with the first
         ' month undiscounted and each later month multiplied by Rate once more. At a 6% discount
         ' rate the factor (1 - 0.995^300) / 0.005 is about 155.54, so a saving of 56 €/month is
-        ' worth about 8,710 €. A discount rate of 0 makes Rate 1 and the factor simply 300.
-        NPVEnCostSav = EnCostSavPM * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
+        ' worth about 8,710 €.
+        NPVEnCostSav = EnCostSavPM * NPVFactor(Rate, 300)
         txtNPVEnSav.Text = NPVEnCostSav
         Dim taxRedn As Double
         ' This can be negative. A lower emission rate after the retrofit can move the tenant into
         ' a higher share band, so the tenant's tax can rise even when total emissions fall.
         taxRedn = preRetCO2Tax - postRetCO2Tax
         Dim NPVTaxRedn As Long
-        NPVTaxRedn = taxRedn * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
+        NPVTaxRedn = taxRedn * NPVFactor(Rate, 300)
         txtNPVTaxRedn.Text = NPVTaxRedn
 
         'Rent increase
@@ -262,8 +262,8 @@ Public Class Form1
         ' The same sum, cut to the years entered. 300 × YearsStaying / 25 is 12 months per year,
         ' so 5 years gives 60 months and a factor of (1 - 0.995^60) / 0.005 ≈ 51.9 at 6%. A value
         ' of 0 gives 0 months, so all three interim values are 0.
-        EnSavNPV = EnCostSavPM * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
-        taxRednNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
+        EnSavNPV = EnCostSavPM * NPVFactor(Rate, 300 * YearsStaying / 25)
+        taxRednNPV = taxRedn * NPVFactor(Rate, 300 * YearsStaying / 25)
         totalEnTaxSavNPVnow = EnSavNPV + taxRednNPV
         rentPayNPV = RentIncrNPV(rentIncrPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
         benefitsSoFar = totalEnTaxSavNPVnow - rentPayNPV
@@ -497,11 +497,11 @@ Public Class Form1
         EnCostSavPM = EnCostSav
         Disc = Val(txtDiscRate.Text)
         Rate = 1 - (Disc / 1200)
-        NPVEnCostSav = EnCostSavPM * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
+        NPVEnCostSav = EnCostSavPM * NPVFactor(Rate, 300)
         txtNPVEnSav.Text = NPVEnCostSav
 
         taxRedn = preRetCO2Tax - postRetCO2Tax
-        NPVTaxRedn = taxRedn * If(Rate = 1, 300, (1 - Rate ^ (300)) / (1 - Rate))
+        NPVTaxRedn = taxRedn * NPVFactor(Rate, 300)
         txtNPVTaxRedn.Text = NPVTaxRedn
 
         'Rent increase
@@ -555,8 +555,8 @@ Public Class Form1
 
         YearsStaying = Val(txtYrsStaying.Text)
 
-        EnSavNPV = EnCostSavPM * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
-        taxRednNPV = taxRedn * If(Rate = 1, 300 * YearsStaying / 25, (1 - Rate ^ (300 * YearsStaying / 25)) / (1 - Rate))
+        EnSavNPV = EnCostSavPM * NPVFactor(Rate, 300 * YearsStaying / 25)
+        taxRednNPV = taxRedn * NPVFactor(Rate, 300 * YearsStaying / 25)
         totalEnTaxSavNPVnow = EnSavNPV + taxRednNPV
         rentPayNPV = RentIncrNPV(rentIncrPM, threeYrRentIncr, Rate, 300 * YearsStaying / 25)
         benefitsSoFar = totalEnTaxSavNPVnow - rentPayNPV
@@ -574,6 +574,14 @@ Public Class Form1
             MsgBox("WARNING: The landlady/landlord has increased the annual rent by " & Math.Round(rentIncrPerSqM, 2) & " euros per square meter per month, which is higher than the legally permissible maxmum of 2.00 euros/m2/month. You should also check whether the annual rent increase is within the legal limit of 8% of the energy efficiency improvement costs.")
         End If
     End Sub
+
+    ''' <summary>
+    ''' Sum of Rate to the power 0 to months - 1: (1 - Rate ^ months) / (1 - Rate), or simply months
+    ''' when a discount rate of 0 makes Rate 1.
+    ''' </summary>
+    Private Function NPVFactor(Rate As Double, months As Double) As Double
+        Return If(Rate = 1, months, (1 - Rate ^ months) / (1 - Rate))
+    End Function
 
     ''' <summary>
     ''' Present value of the monthly rent increase over the given number of months. The increase
